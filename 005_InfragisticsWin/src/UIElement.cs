@@ -57,7 +57,7 @@ namespace Infragistics.Win
 		}
 
 		/// <summary>
-		/// The element's bounds in the control's client coordinates. A new size dirties the child elements.
+		/// The element's bounds in the control's client coordinates. A new rect dirties the child elements.
 		/// </summary>
 		public Rectangle Rect
 		{
@@ -67,7 +67,7 @@ namespace Infragistics.Win
 			}
 			set
 			{
-				if (this.rect.Size != value.Size)
+				if (this.rect != value)
 				{
 					this.childElementsDirty = true;
 				}
