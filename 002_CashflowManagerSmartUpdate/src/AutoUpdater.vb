@@ -67,9 +67,9 @@ Public Class AutoUpdater
     Private Shared Sub ActivateBackgroundMonitor()
         Dim DoStart As New Threading.ThreadStart(AddressOf CheckforUpdates)
         mStopThread = False
-        ' The thread is created only once. This class never sets mPollThread back to Nothing, so
-        ' later calls only clear mStopThread.
-        If (mPollThread Is Nothing) Then
+        ' A new thread starts when there is none yet or the previous one has ended; while one is
+        ' still alive, clearing mStopThread keeps it polling.
+        If mPollThread Is Nothing OrElse Not mPollThread.IsAlive Then
             mPollThread = New Threading.Thread(DoStart)
             mPollThread.Start()
         End If
@@ -95,7 +95,8 @@ Public Class AutoUpdater
             Dim Interval As Integer = My.Settings.NotificationInterval
             Dim UseNotifications As Boolean = My.Settings.UseNotifications
             Dim updates() As Manifest = Nothing
-            While True
+            ' Polls until MonitorForUpdates = False or ShowAutoUpdate sets mStopThread.
+            While Not mStopThread
                 If mURI IsNot Nothing Then
                     updates = UpdateMan.CheckForUpdates(mURI, mUpdateVersion)
                 Else

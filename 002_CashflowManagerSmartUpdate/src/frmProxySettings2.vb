@@ -49,6 +49,8 @@ Public Class frmProxySettings2
             My.Settings.Username = txtUsername.Text.Trim
             My.Settings.Password = txtPassword.Text.Trim
         End If
+        ' Stored so that the settings are still there when the program starts again.
+        My.Settings.Save()
     End Sub
     Private Function ValidateControls() As Boolean
         Me.Validate()
@@ -56,10 +58,12 @@ Public Class frmProxySettings2
         ' just the focused one.
         ValidateChildren()
         Dim x As Integer
-        For x = 0 To Controls.Count - 1
+        ' A copy, since Mono's ErrorProvider adds its icon windows to Controls when GetError is asked.
+        Dim fields() As Control = Controls.Cast(Of Control)().ToArray()
+        For x = 0 To fields.Length - 1
             ' Only the form's direct controls are checked; any non-empty error fails the whole
             ' save.
-            If ErrorProvider1.GetError(Controls(x)) <> "" Then Return False
+            If ErrorProvider1.GetError(fields(x)) <> "" Then Return False
         Next
 
         Return True
@@ -82,6 +86,11 @@ Public Class frmProxySettings2
         ' The form closes after this whether or not the fields passed.
         SaveData()
         Me.Close()
+    End Sub
+    Private Sub frmProxySettings2_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The dialog closes whether or not its fields pass, as a modal form does on .NET; Mono
+        ' validates every child on close and would otherwise keep it open.
+        e.Cancel = False
     End Sub
     Private Sub txtServer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtServer.Validating
         If txtServer.Text.Trim = String.Empty Then
