@@ -4,15 +4,15 @@ Partial Public Class Notifier
     ''' </summary>
     Private Sub BuildTaskBar()
         With mNotifier
-            .Size = New Size(260, 90)
+            .Size = New Size(300, 90)
             .BackColor = Color.FromArgb(209, 201, 192)
             .TitleColor = Color.FromArgb(93, 84, 67)
             .ContentColor = Color.Black
             .TitleFont = New Font(SystemFonts.DefaultFont, FontStyle.Bold)
             .ContentFont = SystemFonts.DefaultFont
-            .TitleRectangle = New Rectangle(8, 6, 220, 20)
-            .CloseBoxRectangle = New Rectangle(236, 6, 16, 16)
-            .ContentRectangle = New Rectangle(8, 32, 244, 50)
+            .TitleRectangle = New Rectangle(8, 6, 262, 20)
+            .CloseBoxRectangle = New Rectangle(276, 6, 16, 16)
+            .ContentRectangle = New Rectangle(8, 32, 284, 50)
         End With
     End Sub
 End Class
