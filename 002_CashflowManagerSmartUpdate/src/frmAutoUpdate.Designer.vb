@@ -74,7 +74,7 @@ Partial Class frmAutoUpdate
         Me.lblDescription.ForeColor = System.Drawing.Color.Black
         Me.lblDescription.Location = New System.Drawing.Point(12, 40)
         Me.lblDescription.Name = "lblDescription"
-        Me.lblDescription.Size = New System.Drawing.Size(379, 80)
+        Me.lblDescription.Size = New System.Drawing.Size(379, 60)
         Me.lblDescription.TabIndex = 4
         '
         'frmAutoUpdate
