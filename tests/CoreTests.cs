@@ -134,12 +134,14 @@ namespace LibraryTests
 			AppStyleSheet sheet = new AppStyleSheet();
 			sheet.GetRoleAppearance("TextBox").BackColor = Color.Red;
 
-			Thread other = new Thread(delegate() { StyleManager.AppStyleSheet = sheet; });
+			Exception failure = null;
+			Thread other = new Thread(delegate() { try { StyleManager.AppStyleSheet = sheet; } catch (Exception e) { failure = e; } });
 			other.Start();
 			while (other.IsAlive)
 			{
 				Application.DoEvents();
 			}
+			Assert.Null(failure);
 			Assert.Equal(Color.Red, textBox.BackColor);
 			Assert.Equal(Thread.CurrentThread.ManagedThreadId, styledOn);
 			Assert.NotEqual(Color.Red, disposed.BackColor);
