@@ -66,8 +66,11 @@ Namespace Global.CashflowManager.Frameworks.Updater
     ''' One update of the manifest: its version, what it brings and the addresses of its files.
     ''' </summary>
     Public Class Manifest
+        ''' <summary>The update's version number.</summary>
         Public Property Version As Integer
+        ''' <summary>What the update brings.</summary>
         Public Property Description As String
+        ''' <summary>The absolute addresses of the update's files.</summary>
         Public Property Files As Uri()
     End Class
 End Namespace

@@ -6,16 +6,26 @@ Namespace Global.CashflowManager.Toast
     Public Class TaskbarNotifier
         Inherits Form
 
+        ''' <summary>Raised by a click on the title.</summary>
         Public Event TitleClick As EventHandler
+        ''' <summary>Raised by a click on the content.</summary>
         Public Event ContentClick As EventHandler
+        ''' <summary>Raised by a click on the close box.</summary>
         Public Event CloseClick As EventHandler
 
+        ''' <summary>Where the title lies.</summary>
         Public Property TitleRectangle As Rectangle
+        ''' <summary>Where the content lies.</summary>
         Public Property ContentRectangle As Rectangle
+        ''' <summary>Where the close box lies.</summary>
         Public Property CloseBoxRectangle As Rectangle
+        ''' <summary>The font of the title.</summary>
         Public Property TitleFont As Font
+        ''' <summary>The font of the content.</summary>
         Public Property ContentFont As Font
+        ''' <summary>The colour of the title and the close box.</summary>
         Public Property TitleColor As Color
+        ''' <summary>The colour of the content.</summary>
         Public Property ContentColor As Color
 
         Private WithEvents mTimer As New Timer
@@ -24,6 +34,7 @@ Namespace Global.CashflowManager.Toast
         Private mTimeToShow, mTimeToStay, mTimeToHide As Integer
         Private mArea As Rectangle
 
+        ''' <summary>Creates the pop-up: borderless, top-most and not in the taskbar.</summary>
         Public Sub New()
             Me.FormBorderStyle = FormBorderStyle.None
             Me.TopMost = True
