@@ -35,9 +35,10 @@ Namespace Global.CashflowManager.Frameworks.Updater
             End Using
             Dim updates As New List(Of Manifest)
             For Each node As XmlElement In document.SelectNodes("/manifest/update")
-                If CInt(node.GetAttribute("version")) > version Then
+                Dim updateVersion As Integer = CInt(node.GetAttribute("version"))
+                If updateVersion > version Then
                     Dim update As New Manifest
-                    update.Version = CInt(node.GetAttribute("version"))
+                    update.Version = updateVersion
                     update.Description = node.GetAttribute("description")
                     Dim files As New List(Of Uri)
                     For Each file As XmlElement In node.SelectNodes("file")
