@@ -62,6 +62,7 @@ Partial Class frmProxySettings2
         '
         Me.pnlButtons.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.pnlButtons.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.pnlButtons.Controls.Add(Me.cmdSave)
         Me.pnlButtons.Controls.Add(Me.cmdCancel)
         Me.pnlButtons.Location = New System.Drawing.Point(1, 167)

@@ -35,6 +35,7 @@ Public Class ProxySettingsTests
     Public Sub OpensTheStoredSettingsAndSavesThemForTheNextStart()
         Dim shown As New List(Of Object)
         RunDialog(False, 1, Sub(f)
+                                Assert.True(f.ClientRectangle.Contains(f.pnlButtons.Bounds))
                                 shown.Add(f.cboProxyTypes.Text)
                                 shown.Add(f.txtServer.Enabled)
                                 f.chkProxy.Checked = True
