@@ -116,8 +116,10 @@ Public Class AutoUpdater
                         AddHandler Notifier.Closed, AddressOf CloseClick
                         ' Blocks this thread in a message loop until the pop-up closes.
                         Notifier.ShowNotifierOnThread("New Cashflow Manager Update Available", "Click Here to update now.")
-                        mStopThread = True
-                        Exit While
+                        ' Closing it cleared mStopThread if monitoring is still on: this thread polls
+                        ' on after the interval, with a new pop-up, since a closed one cannot be shown again.
+                        Notifier = New Notifier
+                        Threading.Thread.Sleep(Interval)
                     Else
                         Threading.Thread.Sleep(Interval)
                     End If

@@ -83,7 +83,8 @@ Public Class frmProxySettings2
         Me.Close()
     End Sub
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' The form closes after this whether or not the fields passed.
+        ' A checked box with a field that fails keeps the dialog open with its errors shown.
+        If chkProxy.Checked AndAlso Not ValidateControls() Then Exit Sub
         SaveData()
         Me.Close()
     End Sub
@@ -121,7 +122,7 @@ Public Class frmProxySettings2
         End If
     End Sub
     Private Sub txtPort_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtPort.Validating
-        If txtPort.Text.Trim = String.Empty Or Not IsNumeric(txtPort.Text.Trim) Then
+        If txtPort.Text.Trim = String.Empty Or Not Integer.TryParse(txtPort.Text.Trim, Nothing) Then
             ErrorProvider1.SetError(txtPort, "Please enter a valid Port")
             e.Cancel = True
         Else

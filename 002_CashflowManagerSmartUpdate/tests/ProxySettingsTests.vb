@@ -58,11 +58,12 @@ Public Class ProxySettingsTests
     <InlineData("txtUsername", " ", "Please enter a User Name")>
     <InlineData("txtPassword", "", "Please enter a Password")>
     <InlineData("txtPort", "80a", "Please enter a valid Port")>
+    <InlineData("txtPort", "1.5", "Please enter a valid Port")>
     <InlineData("txtPort", "", "Please enter a valid Port")>
     <InlineData("cboProxyTypes", Nothing, "Please Choose a Proxy")>
     Public Sub ABadFieldIsMarkedWhileTheBoxIsCheckedAndStopsTheSave(ByVal field As String, ByVal text As String, ByVal message As String)
         Dim marks As New List(Of String)
-        RunDialog(True, If(text Is Nothing, 2, 1), Sub(f)
+        RunDialog(False, If(text Is Nothing, 2, 1), Sub(f)
                                                        f.txtServer.Text = "new.example"
                                                        Dim bad As Control = f.Controls(field)
                                                        If text IsNot Nothing Then bad.Text = text
@@ -71,10 +72,11 @@ Public Class ProxySettingsTests
                                                            marks.Add(f.ErrorProvider1.GetError(bad))
                                                        Next
                                                        f.cmdSave.PerformClick()
+                                                       Assert.True(f.Visible)
+                                                       f.cmdCancel.PerformClick()
                                                    End Sub)
         Assert.Equal(New String() {"", message, "", message}, marks)
-        Settings.Reload()
-        Assert.True(Settings.UseProxy)
+        Assert.False(Settings.UseProxy)
         Assert.Equal("old.example", Settings.Server)
     End Sub
 

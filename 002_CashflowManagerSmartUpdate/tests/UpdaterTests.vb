@@ -158,6 +158,11 @@ Public Class UpdaterTests
                 Assert.Equal("Version 7001 is available.", window.lblVersion.Text)
                 window.Invoke(New MethodInvoker(AddressOf window.Close))
                 WaitFor(Function() If(OpenForm(Of TaskbarNotifier)() Is Nothing, server, Nothing))
+                ' Monitoring goes on once the pop-up has closed, so the update shows a new one.
+                popup = WaitFor(Function() OpenForm(Of TaskbarNotifier)())
+                AutoUpdater.MonitorForUpdates = False
+                popup.BeginInvoke(New MethodInvoker(Sub() ClickAt(popup, popup.CloseBoxRectangle)))
+                WaitFor(Function() If(OpenForm(Of TaskbarNotifier)() Is Nothing, server, Nothing))
             Finally
                 AutoUpdater.MonitorForUpdates = False
                 AutoUpdater.KillThread()
