@@ -1,6 +1,4 @@
 using System.Windows.Forms;
-using System.Runtime.Serialization.Formatters.Soap;
-using System.Security.Permissions;
 
 namespace Infragistics.Win.UltraWinSchedule.Printing
 {
