@@ -167,7 +167,7 @@ namespace Infragistics.Win.UltraWinEditors
 											// element from the previous pass be reused only if it
 											// matches this button and has not been claimed yet;
 											// with no old elements a fresh one is created.
-											existingButtonElement = UIElement.ExtractExistingElement(oldElements, button.UIElementType, true, button) as UIElement;
+											existingButtonElement = UIElement.ExtractExistingElement(oldElements, button.UIElementType, true, button);
 										}
 
 										// Try to get an instance
