@@ -75,23 +75,23 @@ namespace Infragistics.Win.UltraWinEditors
 		{
 			// First check for <null> reference, and make sure we can actually render
 			//
-            EmbeddableEditorButtonBase editorButton = this.Editor as EmbeddableEditorButtonBase;
+            EmbeddableEditorButtonBase buttonEditor = this.Editor as EmbeddableEditorButtonBase;
             
 			// An empty work rect, a non-button editor or no buttons on either side returns null,
 			// so callers must treat null as "no buttons".
-			if (	editorButton != null 
+			if (	buttonEditor != null 
                 && (workRect.Width > 0 && workRect.Height > 0)
 				&& 
-                (	editorButton.HasButtonsLeft || editorButton.HasButtonsRight))
+                (	buttonEditor.HasButtonsLeft || buttonEditor.HasButtonsRight))
 			{
 				// Holds all the elements
 				ArrayList buttons = null;
 
-				// Ask the EditorButton to compute the extents of the left and right buttons. This is done in one shared routine 
+				// Ask the editor to compute the extents of the left and right buttons. This is done in one shared routine 
 				// to guarantee consistency. A buttons extent is cached as well to prevent the extra call to the owner to get them all 
 				// over again 
 				//
-                editorButton.CalculateButtonExtent(this.Owner, this.OwnerContext);
+                buttonEditor.CalculateButtonExtent(this.Owner, this.OwnerContext);
 
 				// Two passes over one shared work rect: the right buttons are placed first (i ==
 				// 0), then the left, so right buttons get space before the left ones when the edit
@@ -104,19 +104,19 @@ namespace Infragistics.Win.UltraWinEditors
 
 					// Get the right EditorButton array
 					//
-                    EditorButtonsCollection appearances = isLeftButtonArray ? editorButton.ButtonsLeft : editorButton.ButtonsRight;
+                    EditorButtonsCollection sideButtons = isLeftButtonArray ? buttonEditor.ButtonsLeft : buttonEditor.ButtonsRight;
 
                     // Emptiness is checked before start is computed, since start would be -1 for
                     // an empty right collection.
-                    if (appearances.Count > 0)
+                    if (sideButtons.Count > 0)
 					{
 						// Start right to left, order depends on whether we are using the left or right buttons
 						//
-						int start  = isLeftButtonArray ? 0 : appearances.Count - 1;
+						int start  = isLeftButtonArray ? 0 : sideButtons.Count - 1;
 
 						// Loop right to left, or left to right depends on whether we are using the left or right buttons arrays
 						//
-						int end		= isLeftButtonArray ? appearances.Count : -1;
+						int end		= isLeftButtonArray ? sideButtons.Count : -1;
 						// The loop stops at end, not at a bound check, so end is one step past the
 						// last index in the walking direction.
 						int increment = isLeftButtonArray ? 1 : -1;
@@ -128,7 +128,7 @@ namespace Infragistics.Win.UltraWinEditors
 						{
 							// Keep a local reference to the button
 							//
-                            EditorButtonBase button = appearances[k];
+                            EditorButtonBase button = sideButtons[k];
 
 							// Only process visible buttons
 							//
