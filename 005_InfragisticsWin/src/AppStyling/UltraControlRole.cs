@@ -72,7 +72,7 @@ namespace Infragistics.Win.AppStyling
 		{
 			// A disposed control has no element tree worth refreshing, so style changes after
 			// disposal are ignored.
-			if (( !control.IsDisposed ) )
+			if (!control.IsDisposed)
 			{
 				ControlUIElementBase mainUIElement = ((IUltraControlElement)control).MainUIElement;
 				

@@ -26,7 +26,7 @@ namespace Infragistics.Win.AppStyling.Definitions
         /// A class that describes an editor, that is used in determining what types of editors an appstyling role supports.
         /// </summary>
         /// <param name="editorType">A type that must be derived from EmbeddableEditorBase, and must not be an abstract class</param>
-        public EditorDefinition(System.Type editorType): this(editorType, (string[])null)
+        public EditorDefinition(System.Type editorType): this(editorType, null)
 		{}
         
         /// <summary>
