@@ -134,7 +134,7 @@ Public Class AutoUpdater
             ' Errors whose message contains this text end the thread without a message box.
             If Not ex.Message.Contains("not be resolved") Then MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
-            Notifier.CloseNotifer()
+            Notifier.CloseNotifier()
         End Try
 
     End Sub

@@ -43,7 +43,7 @@ Partial Public Class Notifier
         End With
     End Sub
 
-    Sub CloseNotifer()
+    Sub CloseNotifier()
         mNotifier.Close()
     End Sub
 
