@@ -1,5 +1,5 @@
 Public Class frmProxySettings2
-    Private Sub frmProxySettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProxySettings2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         BindData()
         SetControlState(My.Settings.UseProxy)
         ' Handlers are attached only after BindData, so setting chkProxy.Checked from the stored
