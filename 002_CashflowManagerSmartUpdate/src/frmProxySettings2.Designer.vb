@@ -24,7 +24,7 @@ Partial Class frmProxySettings2
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim Appearance5 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
-        Dim Appearance2 As Infragistics.Win.Appearance
+        Dim Appearance2 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance26 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance3 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
@@ -33,7 +33,6 @@ Partial Class frmProxySettings2
         Dim Appearance10 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance4 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
         Dim Appearance6 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
-        Appearance2 = New Infragistics.Win.Appearance
         Me.pnlButtons = New System.Windows.Forms.Panel
         Me.cmdSave = New Infragistics.Win.Misc.UltraButton
         Me.cmdCancel = New Infragistics.Win.Misc.UltraButton
